@@ -1,3 +1,4 @@
+Namespace V2
 ''' <summary>
 ''' ConfigurationName fixes the contract name that endpoints in the application configuration must
 ''' name, so renaming this interface or its namespace does not break the config match, but changing
@@ -96,8 +97,8 @@ End Interface
 <System.Diagnostics.DebuggerStepThroughAttribute(),  _
  System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")>  _
 Public Class ws_gestionContrasenasSoapClient
-    Inherits System.ServiceModel.ClientBase(Of winCRM_Actualizador.WS.ws_gestionContrasenasSoap)
-    Implements winCRM_Actualizador.WS.ws_gestionContrasenasSoap
+    Inherits System.ServiceModel.ClientBase(Of winCRM_Actualizador.WS.V2.ws_gestionContrasenasSoap)
+    Implements winCRM_Actualizador.WS.V2.ws_gestionContrasenasSoap
     
     ''' <summary>
     ''' Uses the single endpoint configured for this contract, and throws if the configuration holds
@@ -202,3 +203,4 @@ Public Class ws_gestionContrasenasSoapClient
         Return MyBase.Channel.GetIPAddress
     End Function
 End Class
+End Namespace
